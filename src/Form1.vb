@@ -61,28 +61,6 @@ Public Class Form1
         Dim buffer() As Byte = System.IO.File.ReadAllBytes(ImagePath)
         Return Convert.ToBase64String(buffer)
     End Function
-    Private Function GetPath(ByVal rc As Rectangle, ByVal r As Integer) As GraphicsPath
-        Dim x As Integer = rc.X
-        Dim y As Integer = rc.Y
-        Dim w As Integer = rc.Width
-        Dim h As Integer = rc.Height
-
-        r <<= 1
-        Dim gp As New GraphicsPath()
-        If (r > 0) Then
-            If (r > h) Then r = h
-            If (r > w) Then r = w
-
-            gp.AddArc(x, y, r, r, 180, 90)
-            gp.AddArc(x + w - r, y, r, r, 270, 90)
-            gp.AddArc(x + w - r, y + h - r, r, r, 0, 90)
-            gp.AddArc(x, y + h - r, r, r, 90, 90)
-            gp.CloseFigure()
-        Else
-            gp.AddRectangle(rc)
-        End If
-        Return gp
-    End Function
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim response As Integer
         response = MessageBox.Show("Upload Order Supplies Items to server?", "NorlaTo Order Supplies", MessageBoxButtons.YesNo)
