@@ -121,4 +121,63 @@ Public Class Form1Tests
         Assert.Equal("<body style='background-color:#123456'><p>News</p>", preview.WebBrowser1.DocumentText)
         Assert.Equal(settings.background_color.ToArgb(), preview.calnera_panel._FillColor.ToArgb())
     End Sub
+
+    ' The folder that README's command serves through stubs/ftp-server as ftp.quizhost.example.
+    Private ReadOnly server As String = Path.Combine(Path.GetTempPath(), "quizhost")
+
+    <Fact>
+    Public Sub UploadNews_PutsTheNewsWithItsBodyTagOnTheServer()
+        settings.background_color = Color.FromArgb(&H12, &H34, &H56)
+        Start()
+        form.HtmlEditControl1.DocumentHTML = "<p>News</p>"
+        File.Delete(Path.Combine(server, "gsg_news2.html"))
+
+        Using New DialogAnswers("Yes", "OK")
+            form.upload_html_news.PerformClick()
+        End Using
+
+        Assert.Equal("<body style='background-color:#123456'><p>News</p>", File.ReadAllText(Path.Combine(server, "gsg_news2.html")))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadNews_FillsTheEditorAndTakesTheNewsColour()
+        File.WriteAllText(Path.Combine(server, "gsg_news2.html"), "<body style='background-color:#654321'><p>Server news</p>")
+        Start()
+
+        Using New DialogAnswers("Yes", "OK")
+            form.download_html_news.PerformClick()
+        End Using
+
+        Assert.Equal("<p>Server news</p>", form.HtmlEditControl1.DocumentHTML)
+        Assert.Equal(Color.FromArgb(&H65, &H43, &H21).ToArgb(), settings.background_color.ToArgb())
+        Assert.Equal("body {background-color: #654321}", form.HtmlEditControl1.CSSText)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadNews_FailedDownloadShowsTheErrorAndKeepsTheNews()
+        File.Delete(Path.Combine(server, "gsg_news2.html"))
+        Start()
+        form.HtmlEditControl1.DocumentHTML = "<p>Local news</p>"
+
+        Using answers As New DialogAnswers("Yes", "OK")
+            form.download_html_news.PerformClick()
+            Assert.Equal("Error", answers.Captions.Last())
+        End Using
+
+        Assert.Equal("<p>Local news</p>", form.HtmlEditControl1.DocumentHTML)
+    End Sub
+
+    <Fact>
+    Public Sub UploadOrderSupplyItems_PutsTheListOnTheServer()
+        Start()
+        form.TabControl1.SelectedTab = form.TabPage2
+        form.order_items.Text = "Paper" & vbLf & "Toner"
+        File.Delete(Path.Combine(server, "gsg_order_supplies_items.txt"))
+
+        Using New DialogAnswers("Yes", "OK")
+            form.Button1.PerformClick()
+        End Using
+
+        Assert.Equal(form.order_items.Text, File.ReadAllText(Path.Combine(server, "gsg_order_supplies_items.txt")))
+    End Sub
 End Class
