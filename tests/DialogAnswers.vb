@@ -1,11 +1,12 @@
 ''' <summary>
-''' Answers the modal dialogs that open while it lives, one a tick, by clicking the buttons named
-''' in order as a person would, and keeps the dialogs' captions.
+''' Answers the modal dialogs that open while it lives by clicking the buttons named, in order,
+''' as a person would, and keeps the dialogs' captions. It waits half a second for a dialog to
+''' settle: Mono's file dialog deadlocks when it closes while making its thumbnails.
 ''' </summary>
 Friend Class DialogAnswers
     Implements IDisposable
 
-    Private ReadOnly timer As New Timer With {.Interval = 50}
+    Private ReadOnly timer As New Timer With {.Interval = 500}
     Private ReadOnly buttons As Queue(Of String)
     Private answered As Form
     Friend ReadOnly Captions As New List(Of String)

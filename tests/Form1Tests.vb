@@ -1,4 +1,3 @@
-Imports System.Collections.Specialized
 Imports CalneRa.My
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -13,10 +12,11 @@ Public Class Form1Tests
     Private form As Form1
 
     Public Sub New()
-        settings.background_color = Color.White
-        settings.news_content_html = ""
-        settings.order_items = New StringCollection()
-        settings.Save()
+        ' As on a first start: nothing saved, each setting at its default.
+        For Each setting As Configuration.SettingsProperty In settings.Properties
+            settings(setting.Name) = Nothing
+            settings.PropertyValues(setting.Name).SerializedValue = Nothing
+        Next
     End Sub
 
     Private Function Start() As Form1
@@ -63,7 +63,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub AddImage_InsertsTheChosenImageAsDataUri()
-        Dim image As String = Path.Combine(Path.GetTempPath(), "calnera_test.png")
+        Dim image As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "calnera_images")).FullName, "test.png")
         Dim bytes As Byte() = {137, 80, 78, 71, 1, 2, 3}
         File.WriteAllBytes(image, bytes)
         Start()
