@@ -19,11 +19,10 @@ Public Class Form1Tests
         Next
     End Sub
 
-    Private Function Start() As Form1
+    Private Sub Start()
         form = New Form1()
         form.Show()
-        Return form
-    End Function
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
