@@ -27,6 +27,7 @@ Public Class CustomRoundedPanel
         End Get
         Set(value As Boolean)
             use_gradient = value
+            Me.Invalidate()
         End Set
     End Property
 
@@ -37,6 +38,7 @@ Public Class CustomRoundedPanel
         End Get
         Set(value As Color)
             gradient_start_color = value
+            Me.Invalidate()
         End Set
     End Property
 
@@ -47,6 +49,7 @@ Public Class CustomRoundedPanel
         End Get
         Set(value As Color)
             gradient_end_color = value
+            Me.Invalidate()
         End Set
     End Property
 
@@ -57,6 +60,7 @@ Public Class CustomRoundedPanel
         End Get
         Set(value As Color)
             panel_inner_fill_color = value
+            Me.Invalidate()
         End Set
     End Property
 
@@ -67,6 +71,7 @@ Public Class CustomRoundedPanel
         End Get
         Set(value As Integer)
             corner_radius = value
+            Me.Invalidate()
         End Set
     End Property
 
@@ -77,6 +82,7 @@ Public Class CustomRoundedPanel
         End Get
         Set(value As Integer)
             border_size = value
+            Me.Invalidate()
         End Set
     End Property
 
@@ -91,8 +97,7 @@ Public Class CustomRoundedPanel
     End Property
 
     ''' <summary>
-    ''' Property setters do not repaint, so a new corner shape and gradient size only appear
-    ''' because of this refresh.
+    ''' The corner shape and the gradient follow the size, so a resize repaints the whole panel.
     ''' </summary>
     Private Sub CustomRoundedPanel_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Me.Refresh()
@@ -101,9 +106,6 @@ Public Class CustomRoundedPanel
     Protected Overrides Sub OnPaintBackground(e As System.Windows.Forms.PaintEventArgs)
         ' The base paints BackColor first, and that stays visible outside the rounded corners.
         MyBase.OnPaintBackground(e)
-
-        ' Once a gradient paint runs, _FillColor reads Transparent until it is set again.
-        If use_gradient Then panel_inner_fill_color = Color.Transparent
 
         Dim graphics As Graphics = e.Graphics
 
@@ -115,20 +117,23 @@ Public Class CustomRoundedPanel
         ' the top and the end colour at the bottom.
         If use_gradient Then
             'use a gradient fill
-            Dim gradientBrush As LinearGradientBrush = New LinearGradientBrush( _
+            Using gradientBrush As LinearGradientBrush = New LinearGradientBrush( _
             New Point(CInt(Width / 2), 0), New Point(CInt(Width / 2), Height), _
             gradient_start_color, gradient_end_color)
 
-            ' The fill is inset by border_size on each side: a 200x100 panel with border 2
-            ' fills 196x96 at (2,2).
-            RoundedRectangle.FillRoundedRectangle(graphics, gradientBrush, _
-            border_size, border_size, Me.Width - (border_size * 2), _
-            Me.Height - (border_size * 2), corner_radius - 1)
+                ' The fill is inset by border_size on each side: a 200x100 panel with border 2
+                ' fills 196x96 at (2,2).
+                RoundedRectangle.FillRoundedRectangle(graphics, gradientBrush, _
+                border_size, border_size, Me.Width - (border_size * 2), _
+                Me.Height - (border_size * 2), corner_radius - 1)
+            End Using
         Else
             'use a solid fill
-            RoundedRectangle.FillRoundedRectangle(graphics, New SolidBrush(panel_inner_fill_color), _
-            border_size, border_size, Me.Width - (border_size * 2), _
-            Me.Height - (border_size * 2), corner_radius - 1)
+            Using solidBrush As New SolidBrush(panel_inner_fill_color)
+                RoundedRectangle.FillRoundedRectangle(graphics, solidBrush, _
+                border_size, border_size, Me.Width - (border_size * 2), _
+                Me.Height - (border_size * 2), corner_radius - 1)
+            End Using
         End If
 
 

@@ -67,16 +67,22 @@ Public Class Form1
         If response = DialogResult.No Then
             Return
         ElseIf response = DialogResult.Yes Then
-            If My.Computer.Network.Ping("ftp.quizhost.example") = False Then
-                Me.Cursor = Cursors.Default
-                MsgBox("Unable to establish a connection to quizhost server!")
-                Return
-            End If
-            Me.Cursor = Cursors.WaitCursor
+            Try
+                If My.Computer.Network.Ping("ftp.quizhost.example") = False Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox("Unable to establish a connection to quizhost server!")
+                    Return
+                End If
+                Me.Cursor = Cursors.WaitCursor
 
-            Dim client As System.Net.WebClient = New System.Net.WebClient
-            client.Credentials = New System.Net.NetworkCredential("user@quizhost.example", "YOUR_PASSWORD")
-            client.UploadString("ftp://ftp.quizhost.example/gsg_order_supplies_items.txt", order_items.Text)
+                Dim client As System.Net.WebClient = New System.Net.WebClient
+                client.Credentials = New System.Net.NetworkCredential("user@quizhost.example", My.Settings.ftp_password)
+                client.UploadString("ftp://ftp.quizhost.example/gsg_order_supplies_items.txt", order_items.Text)
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MsgBox(ex.ToString(), vbInformation, "Error")
+                Return
+            End Try
             Me.Cursor = Cursors.Default
             MsgBox("Order Supplies items uploaded successfully!")
         End If
@@ -88,17 +94,23 @@ Public Class Form1
         If response = DialogResult.No Then
             Return
         ElseIf response = DialogResult.Yes Then
-            If My.Computer.Network.Ping("ftp.quizhost.example") = False Then
-                Me.Cursor = Cursors.Default
-                MsgBox("Unable to establish a connection to quizhost server!")
-                Return
-            End If
-            Me.Cursor = Cursors.WaitCursor
+            Try
+                If My.Computer.Network.Ping("ftp.quizhost.example") = False Then
+                    Me.Cursor = Cursors.Default
+                    MsgBox("Unable to establish a connection to quizhost server!")
+                    Return
+                End If
+                Me.Cursor = Cursors.WaitCursor
 
-            Dim client As System.Net.WebClient = New System.Net.WebClient
-            client.Credentials = New System.Net.NetworkCredential("user@quizhost.example", "YOUR_PASSWORD")
-            web_color = ColorTranslator.ToHtml(My.Settings.background_color)
-            client.UploadString("ftp://ftp.quizhost.example/gsg_news2.html", "<body style='background-color:" & web_color & "'>" + HtmlEditControl1.DocumentHTML)
+                Dim client As System.Net.WebClient = New System.Net.WebClient
+                client.Credentials = New System.Net.NetworkCredential("user@quizhost.example", My.Settings.ftp_password)
+                web_color = ColorTranslator.ToHtml(My.Settings.background_color)
+                client.UploadString("ftp://ftp.quizhost.example/gsg_news2.html", "<body style='background-color:" & web_color & "'>" + HtmlEditControl1.DocumentHTML)
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MsgBox(ex.ToString(), vbInformation, "Error")
+                Return
+            End Try
             Me.Cursor = Cursors.Default
             MsgBox("News file uploaded successfully!")
         End If
@@ -115,7 +127,7 @@ Public Class Form1
             Dim content As String = ""
             Try
                 Dim client As WebClient = New WebClient()
-                client.Credentials = New NetworkCredential("user@quizhost.example", "YOUR_PASSWORD")
+                client.Credentials = New NetworkCredential("user@quizhost.example", My.Settings.ftp_password)
                 content = client.DownloadString("ftp://ftp.quizhost.example/gsg_news2.html")
             Catch ex As Exception
                 Me.Cursor = Cursors.Default

@@ -22,12 +22,15 @@ Public Class CustomRoundedPanelTests
     End Sub
 
     <Fact>
-    Public Sub GradientFill_RunsFromStartColourAtTheTopToEndColourAtTheBottom()
-        Dim bitmap As Bitmap = Draw(New CustomRoundedPanel With {._UseGradientFillColor = True, ._GradientStartFillColor = Color.Red, ._GradientEndFillColor = Color.Blue})
+    Public Sub GradientFill_RunsFromStartColourAtTheTopToEndColourAtTheBottomAndKeepsTheFillColour()
+        Dim panel As New CustomRoundedPanel With {._FillColor = Color.Green, ._UseGradientFillColor = True, ._GradientStartFillColor = Color.Red, ._GradientEndFillColor = Color.Blue}
+        Dim bitmap As Bitmap = Draw(panel)
 
         Dim top As Color = bitmap.GetPixel(100, 3)
         Dim bottom As Color = bitmap.GetPixel(100, 96)
         Assert.True(top.R > top.B, "top " & top.ToString())
         Assert.True(bottom.B > bottom.R, "bottom " & bottom.ToString())
+        panel._UseGradientFillColor = False
+        Assert.Equal(Color.Green.ToArgb(), Draw(panel).GetPixel(100, 50).ToArgb())
     End Sub
 End Class

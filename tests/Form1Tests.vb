@@ -54,6 +54,7 @@ Public Class Form1Tests
         settings.Reload()
 
         Assert.Equal("<body style='background-color:White'><p>Typed news</p>", settings.news_content_html)
+        Assert.Equal(Color.White.ToArgb(), settings.background_color.ToArgb())
         Assert.Equal({"Paper", "Toner"}, settings.order_items.Cast(Of String)())
         Start()
         Assert.Equal("<p>Typed news</p>", form.HtmlEditControl1.DocumentHTML)
@@ -136,6 +137,7 @@ Public Class Form1Tests
         End Using
 
         Assert.Equal("<body style='background-color:#123456'><p>News</p>", File.ReadAllText(Path.Combine(server, "gsg_news2.html")))
+        AssertRefusedUploadShowsTheError(form.upload_html_news, "gsg_news2.html")
     End Sub
 
     <Fact>
@@ -178,5 +180,22 @@ Public Class Form1Tests
         End Using
 
         Assert.Equal(form.order_items.Text, File.ReadAllText(Path.Combine(server, "gsg_order_supplies_items.txt")))
+        AssertRefusedUploadShowsTheError(form.Button1, "gsg_order_supplies_items.txt")
+    End Sub
+
+    ' The server refuses the upload when a folder stands where the file would go.
+    Private Sub AssertRefusedUploadShowsTheError(upload As Button, name As String)
+        Dim folder As String = Path.Combine(server, name)
+        File.Delete(folder)
+        Directory.CreateDirectory(folder)
+        Try
+            Using answers As New DialogAnswers("Yes", "OK")
+                upload.PerformClick()
+                Assert.Equal("Error", answers.Captions.Last())
+            End Using
+        Finally
+            Directory.Delete(folder)
+        End Try
+        Assert.Equal(Cursors.Default, form.Cursor)
     End Sub
 End Class

@@ -89,6 +89,15 @@ Namespace My
                 Me("order_items") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("YOUR_PASSWORD")>  _
+        Public ReadOnly Property ftp_password() As String
+            Get
+                Return CType(Me("ftp_password"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
