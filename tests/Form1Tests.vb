@@ -137,7 +137,7 @@ Public Class Form1Tests
         End Using
 
         Assert.Equal("<body style='background-color:#123456'><p>News</p>", File.ReadAllText(Path.Combine(server, "gsg_news2.html")))
-        AssertRefusedUploadShowsTheError(form.upload_html_news, "gsg_news2.html")
+        AssertRefusedTransferShowsTheError(form.upload_html_news, "gsg_news2.html")
     End Sub
 
     <Fact>
@@ -156,14 +156,10 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub DownloadNews_FailedDownloadShowsTheErrorAndKeepsTheNews()
-        File.Delete(Path.Combine(server, "gsg_news2.html"))
         Start()
         form.HtmlEditControl1.DocumentHTML = "<p>Local news</p>"
 
-        Using answers As New DialogAnswers("Yes", "OK")
-            form.download_html_news.PerformClick()
-            Assert.Equal("Error", answers.Captions.Last())
-        End Using
+        AssertRefusedTransferShowsTheError(form.download_html_news, "gsg_news2.html")
 
         Assert.Equal("<p>Local news</p>", form.HtmlEditControl1.DocumentHTML)
     End Sub
@@ -180,17 +176,17 @@ Public Class Form1Tests
         End Using
 
         Assert.Equal(form.order_items.Text, File.ReadAllText(Path.Combine(server, "gsg_order_supplies_items.txt")))
-        AssertRefusedUploadShowsTheError(form.Button1, "gsg_order_supplies_items.txt")
+        AssertRefusedTransferShowsTheError(form.Button1, "gsg_order_supplies_items.txt")
     End Sub
 
-    ' The server refuses the upload when a folder stands where the file would go.
-    Private Sub AssertRefusedUploadShowsTheError(upload As Button, name As String)
+    ' The server refuses the transfer when a folder stands where the file would be.
+    Private Sub AssertRefusedTransferShowsTheError(transfer As Button, name As String)
         Dim folder As String = Path.Combine(server, name)
         File.Delete(folder)
         Directory.CreateDirectory(folder)
         Try
             Using answers As New DialogAnswers("Yes", "OK")
-                upload.PerformClick()
+                transfer.PerformClick()
                 Assert.Equal("Error", answers.Captions.Last())
             End Using
         Finally
