@@ -32,11 +32,11 @@ Public Class Form1
         HtmlEditControl1.CSSText = "body {background-color: " & web_color & "}"
         HtmlEditControl1.LicenceKey = "YOUR_LICENCE_KEY"
 
-        Dim oB4 As ToolStripItem = HtmlEditControl1.ToolstripItems.Add(My.Resources.ResourceManager.GetObject("icon2"))
-        oB4.Width = 150
-        oB4.AutoSize = True
-        oB4.ToolTipText = "Add Image"
-        AddHandler oB4.Click, AddressOf oB4_Click
+        Dim addImageButton As ToolStripItem = HtmlEditControl1.ToolstripItems.Add(My.Resources.ResourceManager.GetObject("icon2"))
+        addImageButton.Width = 150
+        addImageButton.AutoSize = True
+        addImageButton.ToolTipText = "Add Image"
+        AddHandler addImageButton.Click, AddressOf addImageButton_Click
 
         order_items.Clear()
         For Each item As String In My.Settings.order_items
@@ -44,15 +44,15 @@ Public Class Form1
         Next
     End Sub
 
-    Private Sub oB4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim k As String = ""
+    Private Sub addImageButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim imagePath As String = ""
         OpenFileDialog1.InitialDirectory = "C:\NorlaTo\images\"
         OpenFileDialog1.Filter = "Image Files|*.jpg;*.png;*.gif"
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.RestoreDirectory = True
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            k = OpenFileDialog1.FileName
-            HtmlEditControl1.InsertHTMLElement("img").SetAttribute("src", "data:image/" + New System.IO.FileInfo(k).Extension.Remove(0, 1) + ";base64," & Base64fromImage(k))
+            imagePath = OpenFileDialog1.FileName
+            HtmlEditControl1.InsertHTMLElement("img").SetAttribute("src", "data:image/" + New System.IO.FileInfo(imagePath).Extension.Remove(0, 1) + ";base64," & Base64fromImage(imagePath))
 
         End If
 
@@ -149,9 +149,9 @@ Public Class Form1
                     If firstPos > -1 AndAlso secondPos > -1 Then
                         wcolor = Strings.Mid(myString, firstPos + firstString.Length + 1, secondPos - firstPos - firstString.Length)
                         Try
-                            Dim colorX As Color = ColorTranslator.FromHtml(wcolor)
+                            Dim newsColor As Color = ColorTranslator.FromHtml(wcolor)
 
-                            My.Settings.background_color = colorX
+                            My.Settings.background_color = newsColor
                             My.Settings.Save()
                             HtmlEditControl1.CSSText = "body {background-color: " & wcolor & "}"
 
@@ -206,19 +206,19 @@ Public Class Form1
     Private Sub do_news_back_container_color()
         If My.Settings.news_content_html.Contains("background-color:") Then
             Dim wcolor As String = ""
-            Dim myString As String = My.Settings.news_content_html
+            Dim content As String = My.Settings.news_content_html
             Dim firstString As String = "background-color:"
             Dim secondString As String = "'>"
-            Dim firstPos As Integer = myString.IndexOf(firstString)
-            Dim secondPos As Integer = myString.IndexOf(secondString, firstPos + firstString.Length)
+            Dim firstPos As Integer = content.IndexOf(firstString)
+            Dim secondPos As Integer = content.IndexOf(secondString, firstPos + firstString.Length)
             If firstPos > -1 AndAlso secondPos > -1 Then
-                wcolor = Strings.Mid(myString, firstPos + firstString.Length + 1, secondPos - firstPos - firstString.Length)
+                wcolor = Strings.Mid(content, firstPos + firstString.Length + 1, secondPos - firstPos - firstString.Length)
 
                 Try
-                    Dim colorX As Color = ColorTranslator.FromHtml(wcolor)
+                    Dim newsColor As Color = ColorTranslator.FromHtml(wcolor)
 
 
-                    Form2.calnera_panel._FillColor = colorX
+                    Form2.calnera_panel._FillColor = newsColor
                     Form2.calnera_panel.Refresh()
 
                 Catch ex As Exception
