@@ -20,7 +20,7 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim folderPath As String = Path.Combine("C:\NorlaTo\images")
+        Dim folderPath As String = "C:\NorlaTo\images"
         If Not Directory.Exists(folderPath) Then
             Directory.CreateDirectory(folderPath)
         End If
@@ -57,7 +57,7 @@ Public Class Form1
         End If
 
     End Sub
-    Private Function Base64fromImage(ImagePath As String) As Object
+    Private Function Base64fromImage(ImagePath As String) As String
         Dim buffer() As Byte = System.IO.File.ReadAllBytes(ImagePath)
         Return Convert.ToBase64String(buffer)
     End Function
@@ -141,13 +141,12 @@ Public Class Form1
                 'get background-color from content and set the backcolor of the button and of the editor's html
                 If content.Contains("background-color:") Then
                     Dim wcolor As String = ""
-                    Dim myString As String = content
                     Dim firstString As String = "background-color:"
                     Dim secondString As String = "'>"
-                    Dim firstPos As Integer = myString.IndexOf(firstString)
-                    Dim secondPos As Integer = myString.IndexOf(secondString, firstPos + firstString.Length)
+                    Dim firstPos As Integer = content.IndexOf(firstString)
+                    Dim secondPos As Integer = content.IndexOf(secondString, firstPos + firstString.Length)
                     If firstPos > -1 AndAlso secondPos > -1 Then
-                        wcolor = Strings.Mid(myString, firstPos + firstString.Length + 1, secondPos - firstPos - firstString.Length)
+                        wcolor = Strings.Mid(content, firstPos + firstString.Length + 1, secondPos - firstPos - firstString.Length)
                         Try
                             Dim newsColor As Color = ColorTranslator.FromHtml(wcolor)
 
